@@ -76,20 +76,22 @@ Namespace Global.TD.SandBar
         Public Property BeginGroup As Boolean
     End Class
 
+    ''' <summary>The items of a bar or a menu; a toolbar's buttons raise its ButtonClick.</summary>
     Public Class ToolbarItemCollection
-        Private ReadOnly _strip As ToolStrip
+        Private ReadOnly _items As ToolStripItemCollection
+        Private ReadOnly _bar As ToolBar
 
-        Friend Sub New(ByVal strip As ToolStrip)
-            _strip = strip
+        Friend Sub New(ByVal items As ToolStripItemCollection, Optional ByVal bar As ToolBar = Nothing)
+            _items = items
+            _bar = bar
         End Sub
 
         Public Sub AddRange(ByVal items As ToolbarItemBase())
             For Each i As ToolbarItemBase In items
-                _strip.Items.Add(i.Item)
-                Dim bar As ToolBar = TryCast(_strip, ToolBar)
+                _items.Add(i.Item)
                 Dim button As ButtonItemBase = TryCast(i, ButtonItemBase)
-                If bar IsNot Nothing AndAlso button IsNot Nothing Then
-                    AddHandler i.Item.Click, Sub(s, e) bar.RaiseButtonClick(button)
+                If _bar IsNot Nothing AndAlso button IsNot Nothing Then
+                    AddHandler i.Item.Click, Sub(s, e) _bar.RaiseButtonClick(button)
                 End If
             Next
         End Sub
@@ -100,7 +102,7 @@ Namespace Global.TD.SandBar
 
         Public Sub New()
             Dock = DockStyle.None
-            Buttons = New ToolbarItemCollection(Me)
+            Buttons = New ToolbarItemCollection(Items)
         End Sub
 
         Public ReadOnly Property Buttons As ToolbarItemCollection
@@ -116,7 +118,7 @@ Namespace Global.TD.SandBar
             MyBase.New(New ToolStripItem() {})
             Dock = DockStyle.None
             AutoSize = False
-            Buttons = New ToolbarItemCollection(Me)
+            Buttons = New ToolbarItemCollection(Items, Me)
         End Sub
 
         Public ReadOnly Property Buttons As ToolbarItemCollection
@@ -185,29 +187,15 @@ Namespace Global.TD.SandBar
         End Sub
     End Class
 
-    Public Class MenuItemCollection
-        Private ReadOnly _menu As ToolStripMenuItem
-
-        Friend Sub New(ByVal menu As ToolStripMenuItem)
-            _menu = menu
-        End Sub
-
-        Public Sub AddRange(ByVal items As MenuButtonItem())
-            For Each i As MenuButtonItem In items
-                _menu.DropDownItems.Add(i.Item)
-            Next
-        End Sub
-    End Class
-
     Public Class MenuBarItem
         Inherits ToolbarItemBase
 
         Public Sub New()
             MyBase.New(New ToolStripMenuItem)
-            MenuItems = New MenuItemCollection(CType(Item, ToolStripMenuItem))
+            MenuItems = New ToolbarItemCollection(CType(Item, ToolStripMenuItem).DropDownItems)
         End Sub
 
-        Public ReadOnly Property MenuItems As MenuItemCollection
+        Public ReadOnly Property MenuItems As ToolbarItemCollection
     End Class
 
     ''' <summary>A menu that opens elsewhere, so it takes no place on the bar.</summary>
