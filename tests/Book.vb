@@ -50,9 +50,9 @@ Public Class Book
         IO.File.WriteAllText(file, text)
     End Sub
 
-    Public Function Open(Optional ByVal culture As String = "en-US") As FrmMain
+    Public Function Open() As FrmMain
         ChDir(Root)
-        Thread.CurrentThread.CurrentCulture = New CultureInfo(culture)
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
         ' The first start of all writes the manifest and starts the program anew; here it is there.
         Call New XpStyles.Create().WriteManifestIfMissing(Application.ExecutablePath)
         aTimer = New System.Timers.Timer()

@@ -85,9 +85,11 @@ Namespace Global.ptxp1102
                 e.Graphics.DrawIcon(_icon, New Rectangle(4, (header.Height - 32) \ 2, 32, 32))
                 textLeft = 40
             End If
-            TextRenderer.DrawText(e.Graphics, _headerText, New Font(Font, FontStyle.Bold),
-                New Rectangle(textLeft, 0, Width - textLeft, header.Height), fore,
-                TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            Using bold As New Font(Font, FontStyle.Bold)
+                TextRenderer.DrawText(e.Graphics, _headerText, bold,
+                    New Rectangle(textLeft, 0, Width - textLeft, header.Height), fore,
+                    TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            End Using
         End Sub
     End Class
 
