@@ -200,8 +200,7 @@ Public Class JobTests
                     Assert.True(first.WaitForExit(60000))
                 End Using
                 Assert.True(IO.File.Exists(exe & ".manifest"))
-                Assert.Single(Running(exe))
-                Process.GetProcessById(Running(exe)(0)).Kill()
+                Process.GetProcessById(Assert.Single(Running(exe))).Kill()
                 Using again = Process.Start(info)
                     Assert.False(again.WaitForExit(8000))
                 End Using
