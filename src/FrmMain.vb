@@ -78,9 +78,9 @@ Public Class FrmMain
                 Dim iWindowHight As Integer = Me.ClientSize.Height
                 Dim iWindowWith As Integer = Me.ClientSize.Width
                 ' Only the client height above 540 counts as extra space. At 540 or less AddHight
-                ' stays 0 and the box keeps its current height.
+                ' stays 0 and the box keeps its normal height of 400.
                 Dim ResetHight As Integer = iWindowHight - 540
-                Dim CurrentHight As Integer = XpBoxView.Height
+                Dim CurrentHight As Integer = 400
                 Dim NewHight As Integer
                 Dim AddHight As Integer
 
@@ -92,8 +92,7 @@ Public Class FrmMain
                     AddHight = NewHight * 2
                 End If
 
-                ' The growth is added to the current height, which only Normal and Minimized set
-                ' back to 400.
+                ' The growth is added to the normal height, so a repeated resize does not add it again.
                 Dim MyHight As Integer = CurrentHight + AddHight
                 XpBoxView.Height = MyHight
                 XpTkPLeft.Width = 300
@@ -461,6 +460,7 @@ Public Class FrmMain
 
 ' Any error ends the load silently, leaving the tree filled up to the failing line.
 errorhandler:
+        If myStreamReader IsNot Nothing Then myStreamReader.Close()
     End Sub
     '*****************************************************************************
     ' Initialisieren der Applikation
@@ -523,7 +523,7 @@ errorhandler:
         Dim myicon As System.Drawing.Icon
         Dim Mnu_3_State As String
         Dim stylecolor As String
-
+        Dim myStreamReader As StreamReader
 
         ' Only US English has its own ini file. French, Spanish and German share ebook.ini.
         Select Case Select_Language
@@ -535,8 +535,8 @@ errorhandler:
                 MyFileIni = HelpPath & "ebook.ini"
         End Select
         If System.IO.File.Exists(MyFileIni) Then
-            Dim myFilestream As New FileStream(MyFileIni, FileMode.Open, FileAccess.ReadWrite)
-            Dim myStreamReader As New StreamReader(myFilestream, Encoding.Default)
+            Dim myFilestream As New FileStream(MyFileIni, FileMode.Open, FileAccess.Read)
+            myStreamReader = New StreamReader(myFilestream, Encoding.Default)
 
             myStreamReader.BaseStream.Seek(0, SeekOrigin.Begin)
 
@@ -806,7 +806,6 @@ errorhandler:
                 End Select
 
             Loop
-            ' The reader is closed only on this path; an error jumps past it.
             myStreamReader.Close()
             HelpeBookIni = True
         Else
@@ -815,6 +814,7 @@ errorhandler:
         Exit Function
 ' The function returns without setting its value, so a read error yields False.
 errorhandler:
+        If myStreamReader IsNot Nothing Then myStreamReader.Close()
         Exit Function
     End Function
     ' ********************************

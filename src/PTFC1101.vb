@@ -552,7 +552,7 @@ Module ptfc1101
        sReturn = Left(sString, lPos)
        Return sReturn
 L0:
-       Return (sReturn = "")
+       Return ""
    End Function
 #End Region
 
@@ -564,15 +564,16 @@ L0:
        Dim lPos As Long
        Dim sReturn As String = sString
        If VarType(vDelimiter) = VariantType.String Then
-           ' The search runs on a lowercased copy, but the position found is used to cut the
+           ' The search runs on lowercased copies, but the position found is used to cut the
            ' original sString. The original casing is therefore kept in the result.
-           lPos = InStr(LCase(sString), vDelimiter)
+           lPos = InStr(LCase(sString), LCase(vDelimiter))
+           ' A delimiter at the very start leaves nothing before it.
+           If lPos = 1 And Not bDelimiter Then Return ""
            ' Without bDelimiter the cut stops just before the delimiter. Example: "Name=Wert"
            ' with "=" gives 5 - 1 = 4, so the result is "Name". With bDelimiter the result is
            ' "Name=".
            If Not bDelimiter Then lPos = lPos - 1
-           ' Delimiter not found (0 - 1 = -1) or found at position 1 both end up at 0. That makes
-           ' the function return the whole string, not an empty one.
+           ' Delimiter not found (0 - 1 = -1) ends up at 0, which returns the whole string.
            If lPos < 1 Then lPos = 0
        Else
            ' A non-string delimiter is taken as a character count: 3 returns the first three
@@ -588,7 +589,7 @@ L0:
        End If
        Exit Function
 L0:
-       Return (LeftStr = "")
+       Return ""
    End Function
 #End Region
 
@@ -617,7 +618,7 @@ L0:
        End If
        Return sReturn
 L0:
-       Return (sReturn = "")
+       Return ""
    End Function
 #End Region
 
@@ -633,7 +634,7 @@ L0:
        If VarType(vDelimiter1) = VariantType.String Then
            ' Only the first occurrence counts. It is searched in the lowercased text, the same
            ' way as in LeftStr.
-           lPos1 = InStr(LCase(sString), vDelimiter1)
+           lPos1 = InStr(LCase(sString), LCase(vDelimiter1))
            ' The +1 skips one character, so only a one-character delimiter is fully dropped.
            ' Example: "key=val;x" with "=" gives 5 + 1 = 6, so the text starts at "val;x".
            If lPos1 > 0 And Not bDelimiter Then lPos1 += 1
@@ -655,7 +656,7 @@ L0:
        End If
        Return sReturn
 L0:
-       Return (sReturn = "")
+       Return ""
    End Function
 #End Region
 
@@ -685,9 +686,9 @@ L0:
        Dim _result As Integer
        isFavorit = False
        If File.Exists(FaFile) = True Then
-           ' ReadWrite access is requested, so a read-only file or one locked by another process
-           ' fails to open. The error handler then returns False.
-           vFile = New FileStream(FaFile, FileMode.Open, FileAccess.ReadWrite)  'Datei öffnen
+           ' Read access is enough, so a read-only file opens too. A file locked by another
+           ' process fails to open, and the error handler then returns False.
+           vFile = New FileStream(FaFile, FileMode.Open, FileAccess.Read)  'Datei öffnen
            ' Encoding.Default is the system ANSI code page, so the file is expected in that
            ' encoding and not UTF-8.
            Dim VEditor As New StreamReader(vFile, System.Text.Encoding.Default) 'Öffnen

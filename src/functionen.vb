@@ -182,13 +182,14 @@ End Sub
 
 ''' <summary>
 ''' Reads style.ini from InstPath line by line. The first line whose trimmed text is 0 to 3 sets
-''' both Aktuel_Style and vStyleColor and ends the function. A missing file or any error selects
+''' both Aktuel_Style and vStyleColor and ends the reading. A missing file or any error selects
 ''' style_2 with "LunaOlive". If the file exists but no line matches, both fields keep their earlier
 ''' values.
 ''' </summary>
 Public Function ReadStyleIni_()
     Dim cpath As String
     Dim readString As String
+    Dim r As StreamReader
     ' file -->   style.ini
     ' 0 = Luna
     ' 1 = home style
@@ -204,7 +205,7 @@ Public Function ReadStyleIni_()
         Dim fs As New FileStream(cpath, FileMode.Open, FileAccess.Read)
         ' Encoding.Default is the system ANSI code page, and the digits 0 to 3 read the same in
         ' any such page.
-        Dim r As New StreamReader(fs, System.Text.Encoding.Default)
+        r = New StreamReader(fs, System.Text.Encoding.Default)
 
         r.BaseStream.Seek(0, SeekOrigin.Begin)
 
@@ -216,19 +217,19 @@ Public Function ReadStyleIni_()
                     Aktuel_Style = style_1
                     vStyleColor = "LunaBlue"
 
-                    Exit Function
+                    Exit While
                 Case "1"
                     Aktuel_Style = style_2
                     vStyleColor = "LunaOlive"
-                    Exit Function
+                    Exit While
                 Case "2"
                     Aktuel_Style = style_3
                     vStyleColor = "LunaSilver"
-                    Exit Function
+                    Exit While
                 Case "3"
                     Aktuel_Style = style_4
                     vStyleColor = "Standard"
-                    Exit Function
+                    Exit While
             End Select
 
         End While
@@ -245,6 +246,7 @@ Public Function ReadStyleIni_()
     Exit Function
 
 Error1:
+    If r IsNot Nothing Then r.Close()
 
     Aktuel_Style = style_2
     vStyleColor = "LunaOlive"

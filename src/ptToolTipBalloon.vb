@@ -31,7 +31,7 @@ Public Class ptToolTipBalloon
 
         ' Index -16 is GWL_STYLE, the window style bits.
         style = Win32.GetWindowLong(tip_window.Handle, -16)
-        style = style Xor ToolTipStyle.WS_BORDER
+        style = style And Not ToolTipStyle.WS_BORDER
         ' TTS_NOPREFIX keeps ampersands in the text literal instead of treating them as mnemonics.
         style = style Or ToolTipStyle.TTS_BALLOON Or ToolTipStyle.TTS_NOPREFIX
 

@@ -141,9 +141,9 @@ Public Class JobTests
             f.ClientSize = New Size(1000, 900)
             Assert.Equal(640, f.XpBoxView.Height)
             Assert.Equal(300, f.XpTkPLeft.Width)
-            ' At 540 or less the box keeps its height.
+            ' At 540 or less the box takes its normal height, not the one that it grew to.
             f.ClientSize = New Size(1000, 500)
-            Assert.Equal(640, f.XpBoxView.Height)
+            Assert.Equal(400, f.XpBoxView.Height)
             f.WindowState = FormWindowState.Minimized
             f.ClientSize = New Size(900, 600)
             Assert.Equal(400, f.XpBoxView.Height)

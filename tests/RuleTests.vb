@@ -31,6 +31,17 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub IniThatOnlyReadingMayOpenIsStillRead()
+        Using b As New Book
+            Using reader As New FileStream(Path.Combine(b.Root, "help/ebooken.ini"), FileMode.Open, FileAccess.Read, FileShare.Read)
+                Dim f = b.Open()
+                Assert.Equal("Book", f.Text)
+                Assert.Equal("One", f.XpLinkedLabel_1.Text)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ContentsLinesBuildTwoLevels()
         Using b As New Book
             b.Write("help\decontents.dat",
@@ -54,6 +65,13 @@ Public Class RuleTests
         Assert.Equal("Error", ResString("999", ""))
         Select_Language = CFr
         Assert.Equal("&View", ResString("300", ""))
+    End Sub
+
+    <Fact>
+    Public Sub LeadingDelimiterLeavesAnEmptyLeftPart()
+        Assert.Equal("", LeftStr(";abc", ";"))
+        Assert.Equal(";", LeftStr(";abc", ";", True))
+        Assert.Equal("", MidStr("key=;x", "=", ";"))
     End Sub
 
     <Theory>
