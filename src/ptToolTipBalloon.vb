@@ -43,19 +43,19 @@ Public Class ptToolTipBalloon
     End Sub
 
     Private Sub SetToolTipCaption(ByVal tip As NativeWindow, ByVal Caption As String)
-        ' wParam 1 is TTI_INFO, which shows the info icon beside the caption.
-        Win32.SendMessage(tip.Handle, ToolTipStyle.TTM_SETTITLE, 1, Caption)
+        ' TTI_INFO shows the info icon beside the caption.
+        Win32.SendMessage(tip.Handle, ToolTipStyle.TTM_SETTITLE, ToolTipIcon.TTI_INFO, Caption)
     End Sub
 
     Private Sub SetToolTipBackColor(ByVal tip As NativeWindow, ByVal c As System.Drawing.Color)
         ' The colour is rebuilt from R, G and B only, dropping alpha. ToWin32 packs it as BGR, so
         ' GhostWhite (248,248,255) becomes 16775416.
-        Dim cr As Integer = ColorTranslator.ToWin32(Color.FromArgb(Convert.ToInt32(c.R), Convert.ToInt32(c.G), Convert.ToInt32(c.B)))
+        Dim cr As Integer = ColorTranslator.ToWin32(Color.FromArgb(c.R, c.G, c.B))
         Win32.SetToolColors(tip.Handle, ToolTipStyle.TTM_SETTIPBKCOLOR, cr, 0)
     End Sub
 
     Private Sub SetToolTipForeColor(ByVal tip As NativeWindow, ByVal c As System.Drawing.Color)
-        Dim cr As Integer = ColorTranslator.ToWin32(Color.FromArgb(Convert.ToInt32(c.R), Convert.ToInt32(c.G), Convert.ToInt32(c.B)))
+        Dim cr As Integer = ColorTranslator.ToWin32(Color.FromArgb(c.R, c.G, c.B))
         Win32.SetToolColors(tip.Handle, ToolTipStyle.TTM_SETTIPTEXTCOLOR, cr, 0)
     End Sub
 
