@@ -24,14 +24,12 @@ Module start
     Public cXpStyle As String
 
     ''' <summary>
-    ''' Each value is parsed by name when the module initialises. A name missing from ThemeStyle
-    ''' makes Enum.Parse throw ArgumentException, so these strings must match the enum members
-    ''' exactly. ReadStyleIni_ maps the style.ini values 0 to 3 onto style_1 to style_4.
+    ''' ReadStyleIni_ maps the style.ini values 0 to 3 onto style_1 to style_4.
     ''' </summary>
-    Public style_1 = System.Enum.Parse(GetType(ThemeStyle), "NormalColor")
-    Public style_2 = System.Enum.Parse(GetType(ThemeStyle), "HomeStead")
-    Public style_3 = System.Enum.Parse(GetType(ThemeStyle), "Metallic")
-    Public style_4 = System.Enum.Parse(GetType(ThemeStyle), "Unthemed")
+    Public style_1 = ThemeStyle.NormalColor
+    Public style_2 = ThemeStyle.HomeStead
+    Public style_3 = ThemeStyle.Metallic
+    Public style_4 = ThemeStyle.Unthemed
 
 ''' <summary>
 ''' Caption characters. The caption functions in functionen join them in field order, so editing or
