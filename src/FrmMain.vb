@@ -76,7 +76,6 @@ Public Class FrmMain
                 XpTkPLeft.Width = 280
             Case "Maximized"
                 Dim iWindowHight As Integer = Me.ClientSize.Height
-                Dim iWindowWith As Integer = Me.ClientSize.Width
                 ' Only the client height above 540 counts as extra space. At 540 or less AddHight
                 ' stays 0 and the box keeps its normal height of 400.
                 Dim ResetHight As Integer = iWindowHight - 540
@@ -110,9 +109,8 @@ Public Class FrmMain
 
         Dim myOffice2003Scheme As TD.SandBar.Office2003Renderer.Office2003ColorScheme
         Dim objOffice2003Renderer As TD.SandBar.Office2003Renderer
-        Dim vOffice As String = vStyleColor
 
-        myOffice2003Scheme = CType(TD.SandBar.Office2003Renderer.Office2003ColorScheme.Parse(GetType(TD.SandBar.Office2003Renderer.Office2003ColorScheme), vOffice), TD.SandBar.Office2003Renderer.Office2003ColorScheme)
+        myOffice2003Scheme = CType(System.Enum.Parse(GetType(TD.SandBar.Office2003Renderer.Office2003ColorScheme), vStyleColor), TD.SandBar.Office2003Renderer.Office2003ColorScheme)
         ' SBManager.Renderer must be an Office2003Renderer here, otherwise the cast throws.
         objOffice2003Renderer = CType(SBManager.Renderer, TD.SandBar.Office2003Renderer)
         objOffice2003Renderer.ColorScheme = myOffice2003Scheme
@@ -211,7 +209,7 @@ Public Class FrmMain
         TbpInhalt.Text = ResString("801", sLanguage)    ' Text in TabControl Contents
     End Sub
     ' Anzeige von Uhrzeit und Datum ' ++++++++++++++
-    Private Function session_time(ByVal aaction As Boolean)
+    Private Sub session_time(ByVal aaction As Boolean)
         ' Hook up the Elapsed event for the timer. 
         AddHandler aTimer.Elapsed, AddressOf OnTimer
         ' The interval is 100 ms, so the clock in StBarP2 lags the system time by at most a tenth
@@ -219,10 +217,9 @@ Public Class FrmMain
         aTimer.Interval = 100
         aTimer.Enabled = aaction
 
-    End Function
+    End Sub
     Private Sub OnTimer(ByVal source As Object, ByVal e As System.Timers.ElapsedEventArgs)
-        Dim myTime As String = ""
-        myTime = TimeString
+        Dim myTime As String = TimeString
         ' Only the first tick fills timestart, so it keeps the time of the session start.
         If Len(Trim(timestart)) = 0 Then
             timestart = TimeString
@@ -322,7 +319,7 @@ Public Class FrmMain
         Dim myFile As String = HelpLanguageDir & cSideLink1
 
         If System.IO.File.Exists(myFile) Then
-            select_HeadLine(CStr(Me.XpLinkedLabel_1.Text))
+            select_HeadLine(Me.XpLinkedLabel_1.Text)
             AxWebBrowser1.Navigate(myFile)
         Else
             myFile = FileError
@@ -335,7 +332,7 @@ Public Class FrmMain
         Dim myFile As String = HelpLanguageDir & cSideLink2
 
         If System.IO.File.Exists(myFile) Then
-            select_HeadLine(CStr(Me.XpLinkedLabel_2.Text))
+            select_HeadLine(Me.XpLinkedLabel_2.Text)
             AxWebBrowser1.Navigate(myFile)
         Else
             myFile = FileError
@@ -347,7 +344,7 @@ Public Class FrmMain
     Private Sub XpLinkedLabel_3_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XpLinkedLabel_3.LinkClicked
         Dim myFile As String = HelpLanguageDir & cSideLink3
         If System.IO.File.Exists(myFile) Then
-            select_HeadLine(CStr(Me.XpLinkedLabel_3.Text))
+            select_HeadLine(Me.XpLinkedLabel_3.Text)
             AxWebBrowser1.Navigate(myFile)
         Else
             myFile = FileError
@@ -400,7 +397,6 @@ Public Class FrmMain
         Dim Mstufen As Integer = 0
         Dim node_1 As Integer = 0
         Dim node_2 As Integer = 0
-        Dim node_3 As Integer = 0
         Dim Key As String
 
         myStreamReader.BaseStream.Seek(0, SeekOrigin.Begin)
@@ -411,7 +407,7 @@ Public Class FrmMain
             .Nodes.Clear()              ' clear old contents
             .Indent = 19
             Do While myStreamReader.Peek > -1
-                Ptcontents = myStreamReader.ReadLine.ToString
+                Ptcontents = myStreamReader.ReadLine()
                 Mvar_1 = CInt(Val(Mid(Ptcontents, 1, 2)))
                 Mvar_2 = CInt(Val(Mid(Ptcontents, 4, 2)))
                 mynummer = Mid(Ptcontents, 7, 3)
@@ -442,12 +438,12 @@ Public Class FrmMain
                     Select Case Mstufen
                         Case 1
                             node_1 = .Nodes.Add(New TreeNode(mybuffer)) ' Übergabe für Treeview + für erste Stufe
-                            .Nodes.Item(node_1).Tag = CStr(myurl)
+                            .Nodes.Item(node_1).Tag = myurl
                         Case 2
                             ' A level-2 line hangs under the most recent level-1 line, so each
                             ' child must follow its parent in the file. Only two levels are built.
                             node_2 = .Nodes.Item(node_1).Nodes.Add(New TreeNode(mybuffer)) ' zweite Stufe
-                            .Nodes.Item(node_1).Nodes.Item(node_2).Tag = CStr(myurl)
+                            .Nodes.Item(node_1).Nodes.Item(node_2).Tag = myurl
                         Case Else
 
                     End Select
@@ -512,16 +508,13 @@ errorhandler:
     Private Function HelpeBookIni() As Boolean
         On Error GoTo errorhandler
         Dim MyFileIni As String = HelpPath & "ebook.ini"
-        Dim myfilename As String
         Dim myPath As String
         Dim myLength As Integer
         Dim myStartpos As Integer
         Dim myString As String
         Dim mywork As String
         Dim myFilter As String
-        Dim TrimPosi As Integer
         Dim myicon As System.Drawing.Icon
-        Dim Mnu_3_State As String
         Dim stylecolor As String
         Dim myStreamReader As StreamReader
 
@@ -542,7 +535,7 @@ errorhandler:
 
             Do While myStreamReader.Peek > -1
                 ' Read Ini File from start.ini
-                mywork = myStreamReader.ReadLine.ToString
+                mywork = myStreamReader.ReadLine()
                 ' erstes Zeichen ab Spalte 1 bis 5 lesen
                 myFilter = Mid(mywork, 1, 5)
                 ' The key is columns 1 to 5, column 6 is skipped, and the value runs to the end of
@@ -557,7 +550,7 @@ errorhandler:
                         If Trim(myPath) <> "" Then
                             Me.Text = myPath
                             cPrgName = myPath               'für spätere Nutzung
-                            XpBoxShow.HeaderText = CStr(myPath)
+                            XpBoxShow.HeaderText = myPath
                         Else
                             Me.Text = a1a()                     'Default-Name
                             cPrgName = a1a()                    'für spätere Nutzung
@@ -830,7 +823,7 @@ errorhandler:
         On Error GoTo errorhandler
 
         Dim SelectSave As TreeNode = TrvInhalt.SelectedNode
-        Dim sHeadString As String = SelectSave.Text.ToString
+        Dim sHeadString As String = SelectSave.Text
 
         Dim sHtmBuffer As String = CStr(SelectSave.Tag)
 
