@@ -508,7 +508,7 @@ errorhandler:
     Private Function HelpeBookIni() As Boolean
         On Error GoTo errorhandler
         Dim MyFileIni As String = HelpPath & "ebook.ini"
-        Dim myPath As String
+        Dim myValue As String
         Dim myLength As Integer
         Dim myStartpos As Integer
         Dim myString As String
@@ -544,13 +544,13 @@ errorhandler:
                 myStartpos = 7                  ' Startposition ab 7
                 myLength = Len(mywork) - myStartpos
                 myLength = myLength + 1         ' Länge des Strings  
-                myPath = Mid(mywork, myStartpos, myLength)
+                myValue = Mid(mywork, myStartpos, myLength)
                 Select Case myFilter
                     Case "pro03"                ' Programmname lesen
-                        If Trim(myPath) <> "" Then
-                            Me.Text = myPath
-                            cPrgName = myPath               'für spätere Nutzung
-                            XpBoxShow.HeaderText = myPath
+                        If Trim(myValue) <> "" Then
+                            Me.Text = myValue
+                            cPrgName = myValue               'für spätere Nutzung
+                            XpBoxShow.HeaderText = myValue
                         Else
                             Me.Text = a1a()                     'Default-Name
                             cPrgName = a1a()                    'für spätere Nutzung
@@ -559,9 +559,9 @@ errorhandler:
                     Case "pro04"       ' assembly.ico Form-Icon
                         ' A value of "0" or empty keeps the designer icon. A missing icon file
                         ' under HelpIconPfad is skipped without error.
-                        If myPath <> "0" Then
-                            If myPath <> "" Then
-                                myString = HelpIconPfad & myPath
+                        If myValue <> "0" Then
+                            If myValue <> "" Then
+                                myString = HelpIconPfad & myValue
                                 If System.IO.File.Exists(myString) Then
                                     myicon = New Icon(myString)
                                     Me.Icon = myicon
@@ -569,15 +569,15 @@ errorhandler:
                             End If
                         End If
                     Case "pro05"                ' XpTaskBox Message
-                        If Trim(myPath) <> "" Then
-                            XpTskBox.HeaderText = myPath
+                        If Trim(myValue) <> "" Then
+                            XpTskBox.HeaderText = myValue
                         Else
                             XpTskBox.HeaderText = a1a()
                         End If
                     Case "pro06"       ' first-steps.ico datenzeile
-                        If myPath <> "0" Then
-                            If myPath <> "" Then
-                                myString = HelpIconPfad & myPath
+                        If myValue <> "0" Then
+                            If myValue <> "" Then
+                                myString = HelpIconPfad & myValue
                                 If System.IO.File.Exists(myString) Then
                                     myicon = New Icon(myString)
                                     XpTskBox.Icon = myicon
@@ -585,15 +585,15 @@ errorhandler:
                             End If
                         End If
                     Case "pro07"                ' XPLinkedLabel_1
-                        If myPath <> "" Then
-                            XpLinkedLabel_1.Text = myPath
+                        If myValue <> "" Then
+                            XpLinkedLabel_1.Text = myValue
                         Else
                             XpLinkedLabel_1.Text = a1b()    'Default
                         End If
                     Case "pro08"               ' Pfad-Datei Icon Label-1.ico
-                        If myPath <> "0" Then
-                            If myPath <> "" Then
-                                myString = HelpIconPfad & myPath
+                        If myValue <> "0" Then
+                            If myValue <> "" Then
+                                myString = HelpIconPfad & myValue
                                 If System.IO.File.Exists(myString) Then
                                     myicon = New Icon(myString)
                                     XpLinkedLabel_1.Icon = myicon
@@ -601,15 +601,15 @@ errorhandler:
                             End If
                         End If
                     Case "pro09"                ' XPLinkedLabel_2
-                        If myPath <> "" Then
-                            XpLinkedLabel_2.Text = myPath
+                        If myValue <> "" Then
+                            XpLinkedLabel_2.Text = myValue
                         Else
                             XpLinkedLabel_2.Text = a1c()    'Default
                         End If
                     Case "pro10"               ' Pfad-Datei Icon Label-2.ico
-                        If myPath <> "0" Then
-                            If myPath <> "" Then
-                                myString = HelpIconPfad & myPath
+                        If myValue <> "0" Then
+                            If myValue <> "" Then
+                                myString = HelpIconPfad & myValue
                                 If System.IO.File.Exists(myString) Then
                                     myicon = New Icon(myString)
                                     XpLinkedLabel_2.Icon = myicon
@@ -617,15 +617,15 @@ errorhandler:
                             End If
                         End If
                     Case "pro11"                ' XPLinkedLabel_3
-                        If myPath <> "" Then
-                            XpLinkedLabel_3.Text = myPath
+                        If myValue <> "" Then
+                            XpLinkedLabel_3.Text = myValue
                         Else
                             XpLinkedLabel_3.Text = a1d()    'Default
                         End If
                     Case "pro12"               ' Pfad-Datei Icon Label-3.ico
-                        If myPath <> "0" Then
-                            If myPath <> "" Then
-                                myString = HelpIconPfad & myPath
+                        If myValue <> "0" Then
+                            If myValue <> "" Then
+                                myString = HelpIconPfad & myValue
                                 If System.IO.File.Exists(myString) Then
                                     myicon = New Icon(myString)
                                     XpLinkedLabel_3.Icon = myicon
@@ -633,15 +633,15 @@ errorhandler:
                             End If
                         End If
                     Case "pro13"                ' Headles - des TaskFenster
-                        If myPath <> "" Then
-                            XpBoxView.HeaderText = myPath
+                        If myValue <> "" Then
+                            XpBoxView.HeaderText = myValue
                         Else
                             XpBoxView.HeaderText = a1e()    'Default
                         End If
                     Case "pro14"               ' dataset.ico BoxView Icon
-                        If myPath <> "0" Then
-                            If myPath <> "" Then
-                                myString = HelpIconPfad & myPath
+                        If myValue <> "0" Then
+                            If myValue <> "" Then
+                                myString = HelpIconPfad & myValue
                                 If System.IO.File.Exists(myString) Then
                                     myicon = New Icon(myString)
                                     XpBoxView.Icon = myicon
@@ -649,15 +649,15 @@ errorhandler:
                             End If
                         End If
                     Case "pro15"                ' Headline - Hilfeseite
-                        If myPath <> "" Then
-                            XpSBarrier.HeaderText = myPath
+                        If myValue <> "" Then
+                            XpSBarrier.HeaderText = myValue
                         Else
                             XpSBarrier.HeaderText = a1a()   'Default
                         End If
                     Case "pro16"               ' language.ico BoxView Icon
-                        If myPath <> "0" Then
-                            If myPath <> "" Then
-                                myString = HelpIconPfad & myPath
+                        If myValue <> "0" Then
+                            If myValue <> "" Then
+                                myString = HelpIconPfad & myValue
                                 If System.IO.File.Exists(myString) Then
                                     myicon = New Icon(myString)
                                     XpSBarrier.Icon = myicon
@@ -665,8 +665,8 @@ errorhandler:
                             End If
                         End If
                     Case "pro18"                ' Dateiname der Start-Seitenlink 1
-                        If myPath <> "" Then
-                            cSideLink1 = Trim(myPath)
+                        If myValue <> "" Then
+                            cSideLink1 = Trim(myValue)
                             ' StartDatei uses HelpLanguageDir as it stands at read time, so the
                             ' language directory must be set before this runs.
                             StartDatei = HelpLanguageDir & cSideLink1
@@ -676,43 +676,43 @@ errorhandler:
                             StartDatei = FileError  'Kein Start-Dateiname, aktuelle Verzeichnis
                         End If
                     Case "pro19"                ' Dateiname der Seitenlink 2
-                        If myPath <> "" Then
-                            cSideLink2 = Trim(myPath)
+                        If myValue <> "" Then
+                            cSideLink2 = Trim(myValue)
                         Else
                             cSideLink2 = FileError
                         End If
                     Case "pro20"                ' Dateiname der Seitenlink 3
-                        If myPath <> "" Then
-                            cSideLink3 = Trim(myPath)
+                        If myValue <> "" Then
+                            cSideLink3 = Trim(myValue)
                         Else
                             cSideLink3 = FileError
                         End If
                     Case "pro21"                 ' Firmname in StatusBar
-                        If myPath <> "" Then
-                            cCompName = myPath
+                        If myValue <> "" Then
+                            cCompName = myValue
                         Else
                             cCompName = a1k()                'Default-Compname
                         End If
                     Case "pro23"                ' in Statuszeile State
-                        If myPath <> "" Then
+                        If myValue <> "" Then
                             ' An empty value keeps the previous value.
-                            cCompState = myPath
+                            cCompState = myValue
                         End If
                     Case "pro25"                ' Firmen Telefon
-                        If myPath <> "" Then
-                            cCompPhone = myPath
+                        If myValue <> "" Then
+                            cCompPhone = myValue
                         End If
                     Case "pro26"                ' Firmen eMail
-                        If myPath <> "" Then
-                            cCompeMail = myPath
+                        If myValue <> "" Then
+                            cCompeMail = myValue
                         End If
                     Case "pro27"                     ' Sprache German & Menu View+
 
-                        If myPath <> "" Then
+                        If myValue <> "" Then
                             ' The value must be numeric. Text makes CDbl throw, and the rest of
                             ' the file is then skipped through the error handler. With 1 the View
                             ' menu is shown; other numbers hide only this language.
-                            If CDbl(Trim(myPath)) = 1 Then
+                            If CDbl(Trim(myValue)) = 1 Then
                                 Mnu_3.Visible = True
                                 Btn_German.Visible = True
                                 Mnu_3_1.Visible = True
@@ -726,8 +726,8 @@ errorhandler:
 
                     Case "pro28"                     ' Sprache Englisch & Menu View+
 
-                        If myPath <> "" Then
-                            If CDbl(Trim(myPath)) = 1 Then
+                        If myValue <> "" Then
+                            If CDbl(Trim(myValue)) = 1 Then
                                 Mnu_3.Visible = True
                                 Btn_Engl.Visible = True
                                 Mnu_3_2.Visible = True
@@ -741,8 +741,8 @@ errorhandler:
 
                     Case "pro29"                     ' Sprache Spain & Menu View+
 
-                        If myPath <> "" Then
-                            If CDbl(Trim(myPath)) = 1 Then
+                        If myValue <> "" Then
+                            If CDbl(Trim(myValue)) = 1 Then
                                 Mnu_3.Visible = True
                                 Btn_Span.Visible = True
                                 Mnu_3_4.Visible = True
@@ -756,8 +756,8 @@ errorhandler:
 
                     Case "pro30"                     ' Sprache Franch & Menu View+
 
-                        If myPath <> "" Then
-                            If CDbl(Trim(myPath)) = 1 Then
+                        If myValue <> "" Then
+                            If CDbl(Trim(myValue)) = 1 Then
                                 Mnu_3.Visible = True
                                 Btn_France.Visible = True
                                 Mnu_3_3.Visible = True
@@ -770,8 +770,8 @@ errorhandler:
                         End If
 
                     Case "pro31"                 ' Farbschema (Style)
-                        If myPath <> "" Then
-                            stylecolor = Trim(myPath)
+                        If myValue <> "" Then
+                            stylecolor = Trim(myValue)
                             ' The vStyleColor values must match Office2003ColorScheme member
                             ' names, because FrmSetStyle parses them.
                             Select Case stylecolor
