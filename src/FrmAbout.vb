@@ -10,7 +10,7 @@ Public Class FrmAbout
         Me.SuspendLayout()
         'load
         AboutLanguage()
-        Lbl_5.Text = String.Format("{0}", AssemblyInfo.Version)
+        Lbl_5.Text = AssemblyInfo.Version
         Style.SetControlsToFlatStyle(New Control, Me, False)
         ' Label colours follow Aktuel_Style. A value matching none of the three styles leaves the
         ' designer colour InactiveCaptionText.

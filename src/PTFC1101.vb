@@ -694,7 +694,7 @@ L0:
            Dim VEditor As New StreamReader(vFile, System.Text.Encoding.Default) 'Öffnen
            ' Peek returns -1 at end of file. An empty file never enters the loop and gives False.
            While VEditor.Peek > -1
-               strFile = VEditor.ReadLine.ToString
+               strFile = VEditor.ReadLine()
                ' The comparison is case-sensitive (ignoreCase is False). Leading or trailing
                ' spaces on a line also make it differ.
                _result = String.Compare(strFile, FaRecord, False)

@@ -127,11 +127,11 @@ Public Function ResString(ByVal rIndex As String, ByVal LgManuel As String) As S
 
     Dim Ausgabetext As String
     Dim rManager As ResourceManager
-    Dim errorasm As Assembly
+    Dim resourceAssembly As Assembly
     Dim rootName As String
 
     ResString = "Error"
-    errorasm = GetType(FrmMain).Assembly
+    resourceAssembly = GetType(FrmMain).Assembly
 
     Select Case Select_Language
         Case CDe
@@ -144,7 +144,7 @@ Public Function ResString(ByVal rIndex As String, ByVal LgManuel As String) As S
 
     ' A new ResourceManager is created on every call. rootName must match the base name of the
     ' .resources embedded in this assembly, or every lookup fails and returns "Error".
-    rManager = New ResourceManager(rootName, errorasm)
+    rManager = New ResourceManager(rootName, resourceAssembly)
     Ausgabetext = rManager.GetString(rIndex)
 
     ' GetString returns Nothing for an unknown key, and Trim turns that into "", so an unknown key
@@ -210,7 +210,7 @@ Public Function ReadStyleIni_()
         r.BaseStream.Seek(0, SeekOrigin.Begin)
 
         While r.Peek > -1
-            readString = r.ReadLine.ToString()
+            readString = r.ReadLine()
 
             Select Case Trim(readString)
                 Case "0"
