@@ -186,7 +186,7 @@ End Sub
 ''' style_2 with "LunaOlive". If the file exists but no line matches, both fields keep their earlier
 ''' values.
 ''' </summary>
-Public Function ReadStyleIni_()
+Public Sub ReadStyleIni_()
     Dim cpath As String
     Dim readString As String
     Dim r As StreamReader
@@ -243,7 +243,7 @@ Public Function ReadStyleIni_()
 
     End If
 
-    Exit Function
+    Exit Sub
 
 Error1:
     If r IsNot Nothing Then r.Close()
@@ -251,7 +251,7 @@ Error1:
     Aktuel_Style = style_2
     vStyleColor = "LunaOlive"
 
-End Function
+End Sub
 
 ''' <summary>
 ''' Always returns False.
